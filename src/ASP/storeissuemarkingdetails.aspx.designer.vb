@@ -6,6 +6,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class indent_storeissuemarkingdetails_aspx
         Inherits Global.Indent_StoreIssueMarkingDetails
+        Implements Global.System.Web.SessionState.IRequiresSessionState
 
         Public Sub New()
             Me.AppRelativeVirtualPath = "~/Indent/StoreIssueMarkingDetails.aspx"
@@ -81,7 +82,7 @@ Namespace ASP
             paginationLink = BuildPaginationLink()
             parser.AddParsedSubObject(paginationLink)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf &
-                "    <script type=""text/javascript"">" & vbCrLf &
+                "    <script type=""text/javascript"" src=""StoreIssueMarkingDetails.js"">" & vbCrLf &
                 "</script>" & vbCrLf &
                 "    <style type=""text/css"">" & vbCrLf &
                 "        #head" & vbCrLf &
