@@ -35,13 +35,13 @@ Namespace Cylaza.Mediware.CAS.Core
                             cmd.Parameters.AddWithValue("itcslno", CInt(objItem.ITC_SlNo))
                             iMarked += cmd.ExecuteNonQuery()
                         End Using
-                        If sFlag = "Y" Then
-                            Using cmd As New NpgsqlCommand("UPDATE store_issue SET sim_marked = 'Y' WHERE sim_slno = @sicslno", con, trans)
-                                cmd.Parameters.AddWithValue("sicslno", CInt(objItem.SicSlno))
-                                cmd.ExecuteNonQuery()
-                            End Using
-                        End If
                     Next
+                    If sFlag = "Y" Then
+                        Using cmd As New NpgsqlCommand("UPDATE store_issue SET sim_marked = 'Y' WHERE sim_slno = ANY(@slnos)", con, trans)
+                            cmd.Parameters.AddWithValue("slnos", lstMarking.Select(Function(objItem) CInt(objItem.SicSlno)).Distinct().ToArray())
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    End If
                     trans.Commit()
                 End Using
             End Using
