@@ -13,7 +13,11 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y $missing
 fi
 
-pg_ctlcluster 15 main status > /dev/null || pg_ctlcluster 15 main start
+# A disk left by a killed server keeps its pid and socket lock files, whose pid another process may now hold.
+if ! pg_isready -q; then
+    rm -f /var/run/postgresql/.s.PGSQL.5432.lock
+    pg_ctlcluster 15 main start
+fi
 if ! su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = 'cas'\"" | grep -q 1; then
     su postgres -c "psql -c \"CREATE ROLE cas LOGIN PASSWORD 'cas'\""
     su postgres -c "createdb -O cas cas"
