@@ -138,8 +138,9 @@ Partial Public Class Indent_StoreIssueMarkingDetails
                 _GenFun.RunScript(Me, "setTimeout(function(){ParentDialogClose();},1000);", False)
             End If
         Catch ex As Exception
-            ' Failures are only logged. No message is shown and the dialog stays open.
+            ' Failures are logged and shown, and the dialog stays open.
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _GenFun.RunScript(Me, "ShowError('Error','Items not Marked');", False)
         End Try
     End Sub
 

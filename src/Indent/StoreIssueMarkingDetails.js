@@ -1,6 +1,6 @@
 // The page's own script: the functions that the scripts sent by GenFunction.RunScript call.
 
-// Shows a message of the given type ('Info', 'Warning') in the page's message box.
+// Shows a message of the given type ('Info', 'Warning', 'Error') in the page's message box.
 function ShowError(type, message) {
     var box = document.getElementById('divErrorMessage');
     box.className = 'msg' + type;
