@@ -12,7 +12,7 @@ Partial Public Class Indent_StoreIssueMarkingDetails
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        _genfun.CheckSession()
+        _GenFun.CheckSession()
         ' Binding only on the first load keeps the posted ticks. Rebinding on a postback would
         ' recreate the rows before BtnSave_Click reads them.
         If Not Page.IsPostBack Then
@@ -24,7 +24,7 @@ Partial Public Class Indent_StoreIssueMarkingDetails
 
         ' This runs on every request, including postbacks, so the master script is re-run after
         ' each save.
-        _genfun.RunScript(Me, "DrawMaster();", False)
+        _GenFun.RunScript(Me, "DrawMaster();", False)
     End Sub
 
 
