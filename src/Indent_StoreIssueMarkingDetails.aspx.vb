@@ -43,14 +43,12 @@ Partial Public Class Indent_StoreIssueMarkingDetails
                 _DtList = (New IndentBLL()).GetChildDataForSRMarkingBySlNo(reqnos)
                 RptChildItemDetails.DataSource = _DtList
                 RptChildItemDetails.DataBind()
-                Dim numfmt As Decimal
                 For i As Integer = 0 To RptChildItemDetails.Items.Count - 1
                     ' The first hospital record's HospitalDecimal sets the digits after the point.
                     ' For example, 2 turns "12.5" into "12.50". Only the label text changes, not
                     ' the bound data.
                     objHospital = objHospBLL.Retrieve(criteria)(0)
-                    numfmt = Convert.ToDecimal(objHospital.HospitalDecimal)
-                    CType(RptChildItemDetails.Items(i).FindControl("ITN_MRP"), Label).Text = FormatNumber(CType(RptChildItemDetails.Items(i).FindControl("ITN_MRP"), Label).Text, Convert.ToInt32(numfmt))
+                    CType(RptChildItemDetails.Items(i).FindControl("ITN_MRP"), Label).Text = FormatNumber(CType(RptChildItemDetails.Items(i).FindControl("ITN_MRP"), Label).Text, objHospital.HospitalDecimal)
                 Next
             End If
 
