@@ -85,8 +85,8 @@ Partial Public Class Indent_StoreIssueMarkingDetails
     Private Sub SaveStoreReceipt()
         Try
             Dim checkCount As Integer = 0
-            Dim flag As Boolean
-            Dim flagcount As String
+            Dim itemsMarked As Boolean
+            Dim allMarkedFlag As String
             Dim Markinglist As List(Of StoreIssueMarkingDto) = New List(Of StoreIssueMarkingDto)
 
             With RptChildItemDetails
@@ -115,20 +115,20 @@ Partial Public Class Indent_StoreIssueMarkingDetails
                 _GenFun.RunScript(Me, "ShowError('Warning','Please Select Any Medicine');", False)
                 Exit Sub
             Else
-                flagcount = ""
+                allMarkedFlag = ""
                 ' Worked example: with 5 rows shown, ticking all 5 sends "Y" and ticking 3 sends
                 ' "N". The count covers every row on the page, not only rows still unmarked.
                 If checkCount = RptChildItemDetails.Items.Count Then
                     'Update Flag iff all child items are mrked 
-                    flagcount = "Y"
+                    allMarkedFlag = "Y"
                 Else
-                    flagcount = "N"
+                    allMarkedFlag = "N"
                 End If
-                flag = (New IndentBLL).SaveSRMarkingData(Markinglist, flagcount)
+                itemsMarked = (New IndentBLL).SaveSRMarkingData(Markinglist, allMarkedFlag)
             End If
             ' A False result from the save still closes the parent dialog after 1 second, just as
             ' success does.
-            If flag = True Then
+            If itemsMarked = True Then
                 _GenFun.RunScript(Me, "ShowError('Info','Items Marked Successfully');", False)
                 _GenFun.RunScript(Me, "setTimeout(function(){ParentDialogClose();},1000);", False)
             Else
