@@ -271,7 +271,7 @@ Namespace ASP
             Dim item As RepeaterItem
             Dim hidden As HtmlInputHidden = DirectCast(sender, HtmlInputHidden)
             item = DirectCast(hidden.BindingContainer, RepeaterItem)
-            hidden.Value = Convert.ToString(StrConv(CStr(item.DataItem("ITC_DESC")), VbStrConv.ProperCase), CultureInfo.CurrentCulture)
+            hidden.Value = StrConv(CStr(item.DataItem("ITC_DESC")), VbStrConv.ProperCase)
         End Sub
 
         Private Function BuildHidItCode() As HtmlInputHidden
@@ -585,7 +585,7 @@ Namespace ASP
             saveButton.Text = "Save"
             saveButton.CssClass = "NewButton"
             CType(saveButton, IAttributeAccessor).SetAttribute("Style", "padding: 5px;" & vbCrLf & "                    height: 37px; width: 100px;")
-            saveButton.TabIndex = CShort(4)
+            saveButton.TabIndex = 4
             Return saveButton
         End Function
 
